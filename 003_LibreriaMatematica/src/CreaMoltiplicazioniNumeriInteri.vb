@@ -325,15 +325,14 @@ Public Class CreaMoltiplicazioniNumeriInteri
     Public Shared Function Moltiplicazione999SenzaCambioUnitaDecineTrovaProdotto()
         Dim PrimoTermine3Cifre As Integer = Int(Rnd() * 9) + 1
         Dim SecondoTermine3Cifre As Integer = Int(Rnd() * 9) + 1
-        ' The hundreds digit is drawn from 0..8, so the first factor can come out with only two
-        ' digits.
-        Dim TerzoTermine3Cifre As Integer = Int(Rnd() * 9)
+        Dim TerzoTermine3Cifre As Integer = Int(Rnd() * 9) + 1
         Dim SecondoTermine1Cifra As Integer = Int(Rnd() * 8) + 2
-        ' Both the units and tens products must reach 10; the hundreds check adds only the carry
-        ' of the tens product itself. Example: 055 x 2 gives 10, then 10, then 0+1 = 1, so 110.
-        Do While ((PrimoTermine3Cifre * SecondoTermine1Cifra < 10) Or (SecondoTermine3Cifre * SecondoTermine1Cifra < 10) Or (TerzoTermine3Cifre * SecondoTermine1Cifra + SecondoTermine3Cifre * SecondoTermine1Cifra \ 10 > 9))
+        ' Both the units and tens products must reach 10; the hundreds product plus the carry of
+        ' the tens column (its product plus the units carry) must stay at most 9. Example: 155 x 2
+        ' gives 10, then 10+1 = 11, then 2+1 = 3, so 310.
+        Do While ((PrimoTermine3Cifre * SecondoTermine1Cifra < 10) Or (SecondoTermine3Cifre * SecondoTermine1Cifra < 10) Or (TerzoTermine3Cifre * SecondoTermine1Cifra + (SecondoTermine3Cifre * SecondoTermine1Cifra + PrimoTermine3Cifre * SecondoTermine1Cifra \ 10) \ 10 > 9))
             PrimoTermine3Cifre = Int(Rnd() * 9) + 1.0F
-            TerzoTermine3Cifre = Int(Rnd() * 9)
+            TerzoTermine3Cifre = Int(Rnd() * 9) + 1.0F
             SecondoTermine3Cifre = Int(Rnd() * 9) + 1.0F
             SecondoTermine1Cifra = Int(Rnd() * 9) + 1.0F
         Loop

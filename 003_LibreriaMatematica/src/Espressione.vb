@@ -97,10 +97,10 @@ Public Class Espressione
                 CifraSinistra = Mid(Espr, i1 - 1, 1)
                 CifraDestra = Mid(Espr, i3 + 1, 1)
 
-                ' The start of the text or an opening bracket counts as "0", so a number with no
+                ' The start or end of the text, or a bracket, counts as "0", so a number with no
                 ' operator beside it gives the key "00".
                 If CifraSinistra = "|" Or CifraSinistra = "(" Then CifraSinistra = "0"
-                If CifraDestra = "|" Or CifraDestra = "(" Then CifraDestra = "0"
+                If CifraDestra = "|" Or CifraDestra = ")" Then CifraDestra = "0"
 
 
                 Resto = Mid(Espr, 1, i1 - 1)
