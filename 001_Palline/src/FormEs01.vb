@@ -1621,7 +1621,7 @@ Public Class FormEs01
         LabelConsegna.Text = "Tobia ha " & NumLett(Numero3) & " palline " & Str3 & ". "
         LabelConsegna.Text = LabelConsegna.Text & "Lucilla ha " & NumLett(Numero1) & " palline " & Str1 & ". "
         LabelConsegna.Text = LabelConsegna.Text & "Terry ha " & NumLett(Numero2) & " palline " & Str2 & ". "
-        LabelConsegna.Text = LabelConsegna.Text & "Terry è Tobia regalano una pallina ciascuno a Lucilla. Quante palline ha ora Lucilla? "
+        LabelConsegna.Text = LabelConsegna.Text & "Terry e Tobia regalano una pallina ciascuno a Lucilla. Quante palline ha ora Lucilla? "
         ArchivioPerStampa(QuantiEserciziCompletati, 0) = LabelConsegna.Text
         PanelNumero.Visible = True
         Try : TextBoxNumero.Focus() : Catch ex As Exception : End Try
@@ -1801,9 +1801,9 @@ Public Class FormEs01
         NascondiPanel()
         ' The time goes into column 2 before QuantiEserciziCompletati is incremented, so it lands
         ' on the row of the exercise just solved, and the next problem writes a fresh row. Tempo
-        ' is in seconds and is written as minutes, a double quote, seconds and a single quote: 75
-        ' becomes 1"15'.
-        CtrlEsattiErratiVerticale1.Esatto() : PulsanteAvanti.Enabled = True : SuonoSi() : ArchivioPerStampa(QuantiEserciziCompletati, 2) = (Tempo \ 60).ToString & """" & (Tempo Mod 60).ToString & "'" : QuantiEserciziCompletati += 1
+        ' is in seconds and is written as minutes, a single quote, seconds and a double quote: 75
+        ' becomes 1'15".
+        CtrlEsattiErratiVerticale1.Esatto() : PulsanteAvanti.Enabled = True : SuonoSi() : ArchivioPerStampa(QuantiEserciziCompletati, 2) = (Tempo \ 60).ToString & "'" & (Tempo Mod 60).ToString & """" : QuantiEserciziCompletati += 1
         PulsanteAvanti.Focus()
     End Sub
     ''' <summary>
