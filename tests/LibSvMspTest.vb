@@ -9,6 +9,9 @@ Public Class CtrlImpostazioniTest
     Private ReadOnly Impostazioni As New ctrlImpostazioni
     Private ReadOnly Pagina As RichTextBox
     Private ReadOnly Parole As New List(Of SpeakProgressEventArgs)
+    ' For each word, as the control left the page: the word's look and the first word's look.
+    Private ReadOnly Aspetti As New List(Of Object())
+    Private Modo As Integer = 0
     Private Completata As Boolean
 
     Public Sub New()
@@ -21,13 +24,17 @@ Public Class CtrlImpostazioniTest
     Private Sub Mostra()
         Finestra.Show()
         Application.DoEvents()
-        AddHandler Impostazioni.MiaVoceImpostazioni.SpeakProgress, Sub(S, E) Parole.Add(E)
+        AddHandler Impostazioni.MiaVoceImpostazioni.SpeakProgress,
+            Sub(S, E)
+                Parole.Add(E)
+                Aspetti.Add({Formato(E.CharacterPosition, Modo), Formato(0, Modo)})
+            End Sub
         AddHandler Impostazioni.MiaVoceImpostazioni.SpeakCompleted, Sub(S, E) Completata = True
         Pagina.Text = "Uno due tre quattro"
     End Sub
 
     Private Function Formato(ByVal Inizio As Integer, ByVal Modo As Integer) As Object
-        Pagina.Select(Inizio, 3)
+        Pagina.Select(Inizio, 1)
         Select Case Modo
             Case 0 : Return Pagina.SelectionColor
             Case 1 : Return Pagina.SelectionBackColor
@@ -61,7 +68,8 @@ Public Class CtrlImpostazioniTest
     <InlineData("RadioButtonModificaColoreTesto", 0)>
     <InlineData("RadioButtonEvidenziaSfondo", 1)>
     <InlineData("RadioButtonSottolinea", 2)>
-    Sub ProvaLetturaEvidenziaUnaParolaAllaVoltaPoiRipristina(ByVal Scelta As String, ByVal Modo As Integer)
+    Sub ProvaLetturaEvidenziaUnaParolaAllaVoltaPoiRipristina(ByVal Scelta As String, ByVal ModoScelto As Integer)
+        Modo = ModoScelto
         Mostra()
         Trova(Of CheckBox)(Impostazioni, "CheckBoxEvidenziaParolaDuranteLettura").Checked = True
         Trova(Of RadioButton)(Impostazioni, Scelta).PerformClick()
@@ -70,14 +78,15 @@ Public Class CtrlImpostazioniTest
         Dim Prova = Trova(Of Button)(Impostazioni, "PulsanteProvaVoce"), Interrompi = Trova(Of Button)(Impostazioni, "ButtonInterrompiLettura")
         Prova.PerformClick()
         Assert.False(Prova.Enabled) : Assert.True(Interrompi.Enabled)
-        Attendi(Function() Parole.Count >= 2)
-        Assert.Equal(4, Parole(1).CharacterPosition) : Assert.Equal(3, Parole(1).CharacterCount)
-        Assert.Equal(Evidenziata, Formato(4, Modo))
-        ' Mono's RichTextBox keeps a background once set, whatever is set over it.
-        If Modo <> 1 Then Assert.Equal(Normale, Formato(0, Modo))
         Attendi(Function() Completata)
-        Assert.Equal(4, Parole.Count)
-        If Modo <> 1 Then Assert.Equal(Normale, Formato(14, Modo))
+        Assert.Equal({0, 4, 8, 12}, Parole.Select(Function(P) P.CharacterPosition).ToArray())
+        Assert.Equal({3, 3, 3, 7}, Parole.Select(Function(P) P.CharacterCount).ToArray())
+        Assert.All(Aspetti, Sub(A) Assert.Equal(Evidenziata, A(0)))
+        ' Mono's RichTextBox keeps a background once set, whatever is set over it.
+        If Modo <> 1 Then
+            Assert.Equal(Normale, Aspetti(1)(1))
+            Assert.Equal(Normale, Formato(0, Modo)) : Assert.Equal(Normale, Formato(14, Modo))
+        End If
         Assert.True(Prova.Enabled) : Assert.False(Interrompi.Enabled)
     End Sub
 
@@ -88,14 +97,14 @@ Public Class CtrlImpostazioniTest
         Trova(Of CheckBox)(Impostazioni, "CheckBoxMantieniEvidenziatoDuranteLettura").Checked = True
         Trova(Of RadioButton)(Impostazioni, "RadioButtonModificaColoreTesto").PerformClick()
         Trova(Of Button)(Impostazioni, "PulsanteProvaVoce").PerformClick()
-        Attendi(Function() Parole.Count >= 3)
-        Assert.Equal(Impostazioni.ColoreEvidenziaCarattere, Formato(0, 0))
-        Assert.Equal(Impostazioni.ColoreEvidenziaCarattere, Formato(4, 0))
+        Attendi(Function() Completata)
+        Assert.All(Aspetti, Sub(A) Assert.Equal(Impostazioni.ColoreEvidenziaCarattere, A(1)))
     End Sub
 
     <Fact>
     Sub InterrompiLetturaFermaLeParole()
         Mostra()
+        Pagina.Text = "Uno due tre quattro cinque sei sette otto nove dieci undici dodici"
         Trova(Of Button)(Impostazioni, "PulsanteProvaVoce").PerformClick()
         Attendi(Function() Parole.Count >= 1)
         Dim Interrompi = Trova(Of Button)(Impostazioni, "ButtonInterrompiLettura")
@@ -104,7 +113,7 @@ Public Class CtrlImpostazioniTest
         Dim Lette As Integer = Parole.Count
         Threading.Thread.Sleep(600) : Application.DoEvents()
         Assert.Equal(Lette, Parole.Count)
-        Assert.True(Lette < 4)
+        Assert.True(Lette < 12)
         Assert.True(Trova(Of Button)(Impostazioni, "PulsanteProvaVoce").Enabled) : Assert.False(Interrompi.Enabled)
     End Sub
 
