@@ -21,16 +21,20 @@ Public Class clsOO_Testo
         End Try
     End Function
 
+    Private Shared Function ServiceManager() As Object
+        If oServiceManager Is Nothing Then oServiceManager = CreateObject("com.sun.star.ServiceManager")
+        Return oServiceManager
+    End Function
+
     Private Shared Function Proprieta(ByVal Nome As String, ByVal Valore As Object) As Object
-        Dim oProprieta As Object = oServiceManager.Bridge_GetStruct("com.sun.star.beans.PropertyValue")
+        Dim oProprieta As Object = ServiceManager().Bridge_GetStruct("com.sun.star.beans.PropertyValue")
         oProprieta.Name = Nome
         oProprieta.Value = Valore
         Return oProprieta
     End Function
 
     Private Shared Sub CreaDocumento(ByVal Argomenti() As Object)
-        If oServiceManager Is Nothing Then oServiceManager = CreateObject("com.sun.star.ServiceManager")
-        Dim oDesktop As Object = oServiceManager.createInstance("com.sun.star.frame.Desktop")
+        Dim oDesktop As Object = ServiceManager().createInstance("com.sun.star.frame.Desktop")
         oDocumento = oDesktop.loadComponentFromURL("private:factory/swriter", "_blank", 0, Argomenti)
         oTesto = oDocumento.getText()
         oCursore = oTesto.createTextCursor()
@@ -47,7 +51,6 @@ Public Class clsOO_Testo
     ''' A new Writer document that is not shown, to be saved.
     ''' </summary>
     Public Shared Sub CreaDocumentoNascosto()
-        If oServiceManager Is Nothing Then oServiceManager = CreateObject("com.sun.star.ServiceManager")
         CreaDocumento(New Object() {Proprieta("Hidden", True)})
     End Sub
 
