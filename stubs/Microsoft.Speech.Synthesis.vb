@@ -64,8 +64,6 @@ Namespace Microsoft.Speech.Synthesis
         Public Event SpeakCompleted As EventHandler(Of SpeakCompletedEventArgs)
 
         Private m_Voce As String = "it"
-        Private m_Rate As Integer = 0
-        Private m_TtsVolume As Integer = 100
         ' One reading at a time; a SpeakAsync made during another waits for it.
         Private ReadOnly m_Coda As New Object
         ' Each reading holds the Annullo it was started with; SpeakAsyncCancelAll sets it.
@@ -100,23 +98,9 @@ Namespace Microsoft.Speech.Synthesis
         ''' <summary>
         ''' -10 (a third of the normal speed) to 10 (three times it).
         ''' </summary>
-        Public Property Rate As Integer
-            Get
-                Return m_Rate
-            End Get
-            Set(ByVal value As Integer)
-                m_Rate = value
-            End Set
-        End Property
+        Public Property Rate As Integer = 0
 
-        Public Property TtsVolume As Integer
-            Get
-                Return m_TtsVolume
-            End Get
-            Set(ByVal value As Integer)
-                m_TtsVolume = value
-            End Set
-        End Property
+        Public Property TtsVolume As Integer = 100
 
         ''' <summary>
         ''' espeak-ng always speaks on the default audio device, so there is nothing to change.
@@ -129,7 +113,7 @@ Namespace Microsoft.Speech.Synthesis
         ''' </summary>
         Private ReadOnly Property ParoleAlMinuto As Integer
             Get
-                Return CInt(Math.Max(80, Math.Min(450, 175 * 3 ^ (m_Rate / 10))))
+                Return CInt(Math.Max(80, Math.Min(450, 175 * 3 ^ (Rate / 10))))
             End Get
         End Property
 
@@ -141,7 +125,7 @@ Namespace Microsoft.Speech.Synthesis
         Public Sub SpeakAsync(ByVal textToSpeak As String)
             Dim Contesto As SynchronizationContext = If(SynchronizationContext.Current, New SynchronizationContext())
             Dim Annullo As ManualResetEvent = m_Annullo
-            Dim Voce As String = m_Voce, Velocita As Integer = ParoleAlMinuto, Volume As Integer = m_TtsVolume
+            Dim Voce As String = m_Voce, Velocita As Integer = ParoleAlMinuto, Volume As Integer = TtsVolume
             Dim Lettore As New Thread(
                 Sub()
                     SyncLock m_Coda

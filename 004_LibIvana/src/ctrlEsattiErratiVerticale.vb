@@ -35,7 +35,7 @@ Public Class ctrlEsattiErratiVerticale
             Return LabelEsatti.ForeColor
         End Get
         Set(ByVal value As Color)
-            For Each Etichetta As Label In {LabelEsatti, LabelQuantiEsatti, LabelErrati, LabelQuantiErrati}
+            For Each Etichetta As Label In Etichette()
                 Etichetta.ForeColor = value
             Next
         End Set
@@ -49,7 +49,7 @@ Public Class ctrlEsattiErratiVerticale
             Return LabelEsatti.Font.Size
         End Get
         Set(ByVal value As Single)
-            For Each Etichetta As Label In {LabelEsatti, LabelQuantiEsatti, LabelErrati, LabelQuantiErrati}
+            For Each Etichetta As Label In Etichette()
                 Etichetta.Font = New Font(Etichetta.Font.FontFamily, value, Etichetta.Font.Style)
             Next
         End Set
@@ -99,6 +99,13 @@ Public Class ctrlEsattiErratiVerticale
         m_ImmagineSi = If(ImmagineSi = "", Nothing, Image.FromFile(ImmagineSi))
         m_ImmagineNo = If(ImmagineNo = "", Nothing, Image.FromFile(ImmagineNo))
     End Sub
+
+    ''' <summary>
+    ''' The captions and the counts.
+    ''' </summary>
+    Private Function Etichette() As Label()
+        Return {LabelEsatti, LabelQuantiEsatti, LabelErrati, LabelQuantiErrati}
+    End Function
 
     Private Sub MostraConteggi()
         LabelQuantiEsatti.Text = m_QuantiEsatti.ToString
