@@ -31,12 +31,14 @@ Public Class NumeriInLettereTest
     <Fact>
     Sub DecimaliDopoLaE()
         Assert.Equal("dodici e cinque", NumeroInLettere(12.5D, EnumFormatoNumeroInLettere.Minuscolo))
+        Assert.Equal("dodici e zerocinque", NumeroInLettere(12.05D, EnumFormatoNumeroInLettere.Minuscolo))
     End Sub
 
     <Fact>
     Sub EuroConCentesimiEErroreOltreDueDecimali()
         Assert.Equal("Dodici/50", EuroInLettere(12.5D, EnumFormatoNumeroInLettere.Capitalizzato))
         Assert.Equal("CENTO/00", EuroInLettere(100D, EnumFormatoNumeroInLettere.Maiuscolo))
+        Assert.Equal("Dodici/50", EuroInLettere(New Decimal(12500, 0, 0, False, 3), EnumFormatoNumeroInLettere.Capitalizzato))
         Assert.Throws(Of NotSupportedException)(Function() EuroInLettere(1.234D, EnumFormatoNumeroInLettere.Minuscolo))
     End Sub
 
@@ -198,7 +200,7 @@ Public Class MoltiplicazioniTest
             Dim N() As Integer = Verifica(Genera(GetType(CreaMoltiplicazioniNumeriInteri), Nome), "x"c)
             Assert.Equal(Cifre, N(0).ToString.Length)
             Assert.Equal(Cifre, N(2).ToString.Length)
-            Assert.InRange(N(1), 1, 9)
+            Assert.InRange(N(1), 2, 9)
             Assert.Equal(CambiAttesi, Cambi(N(0), N(1), "x"c))
         Next
     End Sub
@@ -245,6 +247,20 @@ Public Class EspressioneTest
                 Dim Testo As String = Espr.CreaEspressione()
                 Assert.Equal(CDbl(Espr.Risultato), Valore(Espr, Testo))
             Next
+        End Using
+    End Sub
+
+    <Fact>
+    Sub LivelloAltoConPiuDiTrentaParentesi()
+        Using Espr As New Espressione()
+            Dim Coppie As Integer = 0
+            For Volta As Integer = 1 To 10
+                Espr.Risultato = 30 : Espr.Livello = 30
+                Dim Testo As String = Espr.CreaEspressione()
+                Coppie = Math.Max(Coppie, Testo.Count(Function(C) "([{".Contains(C)))
+                Assert.Equal(30.0, Valore(Espr, Testo))
+            Next
+            Assert.InRange(Coppie, 16, 60)
         End Using
     End Sub
 

@@ -33,7 +33,8 @@ Public Class ConvertiDaCifreInLettere
     If ParteDecimale > 0 Then
       'risolvi la parte decimale
       StrNumero = ParteDecimale.ToString().Substring(2)
-      Stringa = NumeroInLettere(Truncate(Numero)) & " e " & NumeroInLettere(Decimal.Parse(StrNumero))
+      ' Each zero in front of the decimals is read as "Zero", so 12.05 gives "Dodici e ZeroCinque".
+      Stringa = NumeroInLettere(Truncate(Numero)) & " e " & StrNumero.Substring(0, StrNumero.Length - StrNumero.TrimStart("0"c).Length).Replace("0", If(SpazioSeparatore, " Zero", "Zero")) & NumeroInLettere(Decimal.Parse(StrNumero))
     Else
       'risolvi la parte intera
       If Numero = 0 Then
@@ -49,8 +50,11 @@ Public Class ConvertiDaCifreInLettere
           Progr += CByte(1)
           Dim Terzina As String = StrNumero.Substring(Idx, 3)
 
-          ' Zero groups are skipped so no bare group name such as "mila" is emitted.
+          ' Zero groups are skipped so no bare group name such as "mila" is emitted. In the spaced
+          ' formats a group of 1 after another group gets the separator that RisolviTerzina gives
+          ' the others, so 2001000 gives " Duemilioni Mille".
           If CInt(Terzina) > 0 Then
+            If SpazioSeparatore And Stringa <> "" And CInt(Terzina) = 1 Then Stringa &= " "
             Stringa &= RisolviTerzina(Terzina) & GruppoInParola(Progr, CInt(Terzina) = 1)
           End If
           Idx += 3S
@@ -184,7 +188,8 @@ Public Class ConvertiDaCifreInLettere
     Dim ParteDecimale As Decimal = Numero - Truncate(Numero)
     If ParteDecimale > 0 Then
       'risolvi la parte decimale
-      StrNumero = ParteDecimale.ToString().Substring(2)
+      ' Trailing zeros are dropped first, so 0.500 counts as 0.5.
+      StrNumero = ParteDecimale.ToString().Substring(2).TrimEnd("0"c)
       ' Only cents are allowed. A single digit is padded, so 12.5 gives "Dodici/50".
       If StrNumero.Length > 2 Then Throw New NotSupportedException("I decimali non possono essere più di due")
       StrNumero = StrNumero.PadRight(2, "0"c)

@@ -267,7 +267,7 @@ Public Class CreaMoltiplicazioniNumeriInteri
             PrimoTermine3Cifre = Int(Rnd() * 9) + 1.0F
             TerzoTermine3Cifre = Int(Rnd() * 9) + 1.0F
             SecondoTermine3Cifre = Int(Rnd() * 9) + 1.0F
-            SecondoTermine1Cifra = Int(Rnd() * 9) + 1.0F
+            SecondoTermine1Cifra = Int(Rnd() * 8) + 2.0F
         Loop
         ' TerzoTermine3Cifre is the hundreds digit, SecondoTermine3Cifre the tens,
         ' PrimoTermine3Cifre the units.

@@ -107,7 +107,7 @@ Partial Public Class CreaSottrazioniNumeriInteri
         DeceR = DeceM - DeceS
         '
         CentinaiaM = Int(Rnd() * 9) + 10
-        CentinaiaS = Int(Rnd() * DeceM)
+        CentinaiaS = Int(Rnd() * CentinaiaM)
         CentinaiaR = CentinaiaM - CentinaiaS
         Do Until CentinaiaS <= 9 And CentinaiaR <= 9
             CentinaiaS = Int(Rnd() * CentinaiaM)
@@ -140,7 +140,7 @@ Partial Public Class CreaSottrazioniNumeriInteri
         DeceR = DeceM - DeceS
         '
         CentinaiaM = Int(Rnd() * 9) + 10
-        CentinaiaS = Int(Rnd() * DeceM)
+        CentinaiaS = Int(Rnd() * CentinaiaM)
         CentinaiaR = CentinaiaM - CentinaiaS
         Do Until CentinaiaS <= 9 And CentinaiaR <= 9
             CentinaiaS = Int(Rnd() * CentinaiaM)
@@ -206,7 +206,7 @@ Partial Public Class CreaSottrazioniNumeriInteri
         Loop
         '
         CentinaiaM = Int(Rnd() * 9) + 10
-        CentinaiaS = Int(Rnd() * DeceM)
+        CentinaiaS = Int(Rnd() * CentinaiaM)
         CentinaiaR = CentinaiaM - CentinaiaS
         Do Until CentinaiaS <= 9 And CentinaiaR <= 9
             CentinaiaS = Int(Rnd() * CentinaiaM)
@@ -243,7 +243,7 @@ Partial Public Class CreaSottrazioniNumeriInteri
         Loop
         '
         CentinaiaM = Int(Rnd() * 9) + 10
-        CentinaiaS = Int(Rnd() * DeceM)
+        CentinaiaS = Int(Rnd() * CentinaiaM)
         CentinaiaR = CentinaiaM - CentinaiaS
         Do Until CentinaiaS <= 9 And CentinaiaR <= 9
             CentinaiaS = Int(Rnd() * CentinaiaM)

@@ -384,12 +384,13 @@ Public Class Espressione
         Dim Espr1 As String
         Dim I As Integer
         Dim Qt As Integer
-        ' Room for 30 bracket marks; index 0 is not used.
-        Dim P(30) As String
-        Dim N(30) As Integer
+        ' Room for a mark on every character and the empty slot after the last one; index 0 is
+        ' not used.
+        Dim P(Len(EspressioneConParentesiTonde) + 1) As String
+        Dim N(Len(EspressioneConParentesiTonde) + 1) As Integer
 
         Dim Pt As Integer
-        For I = 1 To 30
+        For I = 1 To UBound(P)
 
             P(I) = ""
             N(I) = 0
