@@ -64,6 +64,41 @@ Public Class CtrlImpostazioniTest
         Assert.Equal("Italian", Impostazioni.NomeVoce)
     End Sub
 
+    <Fact>
+    Sub SenzaVociIlControlloSiCaricaEProvaAvvisa()
+        ' espeak-ng with no voice data lists no voice.
+        Environment.SetEnvironmentVariable("ESPEAK_DATA_PATH", IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "senza-voci")).FullName)
+        Try
+            Mostra()
+            Assert.Empty(Trova(Of ListBox)(Impostazioni, "ListBoxVoci").Items)
+            Assert.Equal(10, Trova(Of HScrollBar)(Impostazioni, "HScrollBarVelocitaVoce").Value)
+            Dim Avviso As String = Nothing
+            Using Chiudi As New Timer With {.Interval = 100}
+                AddHandler Chiudi.Tick, Sub()
+                                            For Each Aperta As Form In Application.OpenForms.Cast(Of Form).Where(Function(F) F IsNot Finestra).ToList()
+                                                Avviso = Aperta.Text : Aperta.Close()
+                                            Next
+                                        End Sub
+                Chiudi.Start()
+                Trova(Of Button)(Impostazioni, "PulsanteProvaVoce").PerformClick()
+            End Using
+            Assert.Equal("Errore", Avviso)
+        Finally
+            Environment.SetEnvironmentVariable("ESPEAK_DATA_PATH", Nothing)
+        End Try
+    End Sub
+
+    <Fact>
+    Sub SenzaLetturaSincronizzataLaProvaFinitaRiabilitaIlPulsante()
+        Impostazioni.ImpostaLetturaSincronizzata = False
+        Mostra()
+        Dim Prova = Trova(Of Button)(Impostazioni, "PulsanteProvaVoce")
+        Prova.PerformClick()
+        Attendi(Function() Completata)
+        Application.DoEvents()
+        Assert.True(Prova.Enabled) : Assert.False(Trova(Of Button)(Impostazioni, "ButtonInterrompiLettura").Enabled)
+    End Sub
+
     <Theory>
     <InlineData("RadioButtonModificaColoreTesto", 0)>
     <InlineData("RadioButtonEvidenziaSfondo", 1)>

@@ -25,12 +25,12 @@ Public Class ctrlImpostazioni
     Private Sub MiaVoceImpostazioni_SpeakCompleted(ByVal sender As System.Object, _
                                                    ByVal e As Microsoft.Speech.Synthesis.SpeakCompletedEventArgs) _
                                                    Handles MiaVoceImpostazioni.SpeakCompleted
-        ' Highlighting and the button states are reset here only when synchronized reading is
-        ' enabled.
-        If m_ImpostaLetturaSincronizzata = False Then Exit Sub
-        RipristinaPagina()
+        ' The button states are reset after every reading, the highlighting only when synchronized
+        ' reading is enabled.
         PulsanteProvaVoce.Enabled = True
         ButtonInterrompiLettura.Enabled = False
+        If m_ImpostaLetturaSincronizzata = False Then Exit Sub
+        RipristinaPagina()
     End Sub
     Private Sub MiaVoceImpostazioni_SpeakProgress(ByVal sender As System.Object, _
                                                   ByVal e As Microsoft.Speech.Synthesis.SpeakProgressEventArgs) _
@@ -102,8 +102,9 @@ Public Class ctrlImpostazioni
         Next
         ' Setting the index raises SelectedIndexChanged, which selects that voice and overwrites
         ' m_NomeVoce with the list text. If no name matched, index 0 stays and the first listed
-        ' voice is used. With duplicate names, the last match wins.
-        ListBoxVoci.SelectedIndex = nPosVoceCercato
+        ' voice is used. With duplicate names, the last match wins. With no voice nothing is
+        ' selected.
+        If ListBoxVoci.Items.Count > 0 Then ListBoxVoci.SelectedIndex = nPosVoceCercato
         Try
             ' The scrollbar accepts -10 to 10, the same range as the synthesizer Rate. A stored
             ' speed outside it is dropped here and the bar keeps its previous position.
@@ -135,9 +136,9 @@ Public Class ctrlImpostazioni
         PulsanteProvaVoce.Enabled = False
         ButtonInterrompiLettura.Enabled = True
         ' Name and speed are applied only here. Moving the scrollbar just stores the value, so a
-        ' new speed is heard on the next test.
-        Me.ImpostaVoce()
+        ' new speed is heard on the next test. A voice that is not installed is reported below.
         Try
+            Me.ImpostaVoce()
             Parla(RichTextBoxProvaLettura.Text)
         Catch ex As Exception
             MsgBox("Voce non supportata", MsgBoxStyle.Critical, "Errore")
