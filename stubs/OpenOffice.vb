@@ -46,6 +46,7 @@ Namespace OpenOffice
         Private ReadOnly m_Testo As New Text(Me)
         Private ReadOnly m_Finestra As Form = Nothing
         Private ReadOnly m_Pagina As RichTextBox = Nothing
+        Private m_DaMostrare As Boolean = False
 
         Friend Sub New(ByVal Visibile As Boolean)
             If Not Visibile Then Exit Sub
@@ -68,18 +69,29 @@ Namespace OpenOffice
         End Sub
 
         ''' <summary>
-        ''' Shows the paragraphs again, each with its alignment.
+        ''' Asks for the page to be shown again once the writing is over, when the window's messages
+        ''' run: one redraw for many writes.
         ''' </summary>
         Friend Sub Aggiorna()
-            If m_Pagina Is Nothing OrElse m_Pagina.IsDisposed Then Exit Sub
+            If m_Pagina Is Nothing OrElse m_Pagina.IsDisposed OrElse m_DaMostrare Then Exit Sub
+            m_DaMostrare = True
+            m_Pagina.BeginInvoke(New MethodInvoker(AddressOf Mostra))
+        End Sub
+
+        ''' <summary>
+        ''' Shows the paragraphs again, each with its alignment.
+        ''' </summary>
+        Private Sub Mostra()
+            m_DaMostrare = False
+            If m_Pagina.IsDisposed Then Exit Sub
             m_Pagina.Text = String.Join(vbLf, m_Testo.Paragrafi)
             Dim Inizio As Integer = 0
+            ' The new text is all left aligned, so only the other paragraphs are set.
             For I As Integer = 0 To m_Testo.Paragrafi.Count - 1
                 m_Pagina.Select(Inizio, m_Testo.Paragrafi(I).Length)
                 Select Case m_Testo.Allineamenti(I)
                     Case 1 : m_Pagina.SelectionAlignment = HorizontalAlignment.Right
                     Case 3 : m_Pagina.SelectionAlignment = HorizontalAlignment.Center
-                    Case Else : m_Pagina.SelectionAlignment = HorizontalAlignment.Left
                 End Select
                 Inizio += m_Testo.Paragrafi(I).Length + 1
             Next

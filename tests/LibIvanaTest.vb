@@ -52,6 +52,7 @@ Public Class ClsOO_TestoTest
     ''' The window that shows the visible document, and its page.
     ''' </summary>
     Friend Shared Function PaginaAperta() As RichTextBox
+        Application.DoEvents()
         Dim Finestra As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(F) F.Text.EndsWith("OpenOffice Writer"))
         Return If(Finestra Is Nothing, Nothing, Trova(Of RichTextBox)(Finestra, "Pagina"))
     End Function

@@ -202,7 +202,6 @@ Public Class PallineTest
         Dim Regole As New HashSet(Of String)
         For Giro As Integer = 1 To 20
             Scegli(4)
-            ' The archive holds 101 exercises.
             For Problema As Integer = 1 To 100
                 Dim Testo As String = Consegna()
                 Dim Attesa As String = RispostaDalTesto(Testo)
@@ -231,6 +230,20 @@ Public Class PallineTest
                 Dialogo.Controls.OfType(Of Button).First(Function(B) B.Text = If(NomeFile = "", "Cancel", "Save")).PerformClick()
             End Sub
         Orologio.Start()
+    End Sub
+
+    <Fact>
+    Sub OltreCentoEserciziRestanoTuttiNelFoglio()
+        Scegli(3)
+        Dim Righe As New List(Of String)
+        For Problema As Integer = 1 To 105
+            Dim Testo As String = Consegna()
+            Righe.Add(Testo & Risolvi() & " ")
+            Trova(Of Button)(Es, "PulsanteAvanti").PerformClick()
+        Next
+        Voce("ApriFoglioOpenOfficeToolStripMenuItem").PerformClick()
+        Dim Foglio() As String = ClsOO_TestoTest.PaginaAperta().Lines
+        Assert.Equal(Righe, Foglio.Where(Function(R) R.EndsWith(" ") And Not R.StartsWith("Errori")))
     End Sub
 
     <Fact>

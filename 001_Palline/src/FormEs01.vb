@@ -2,9 +2,10 @@ Imports System
 Imports LibIvana
 Public Class FormEs01
     ''' <summary>
-    ''' Each row holds one exercise, rows 0 to 100. Column 0 holds the problem text with the right
-    ''' answer appended. Column 1 collects the wrong answers in the order given. Column 2 holds the
-    ''' solving time. The row in use is always QuantiEserciziCompletati.
+    ''' Each row holds one exercise, rows 0 to 100 at first; RispostaEsatta adds rows when they run
+    ''' out. Column 0 holds the problem text with the right answer appended. Column 1 collects the
+    ''' wrong answers in the order given. Column 2 holds the solving time. The row in use is always
+    ''' QuantiEserciziCompletati.
     ''' </summary>
     Dim ArchivioPerStampa(100, 2) As String
     Dim QuantiEserciziCompletati As Integer = 0
@@ -1804,6 +1805,13 @@ Public Class FormEs01
         ' is in seconds and is written as minutes, a single quote, seconds and a double quote: 75
         ' becomes 1'15".
         CtrlEsattiErratiVerticale1.Esatto() : PulsanteAvanti.Enabled = True : SuonoSi() : ArchivioPerStampa(QuantiEserciziCompletati, 2) = (Tempo \ 60).ToString & "'" & (Tempo Mod 60).ToString & """" : QuantiEserciziCompletati += 1
+        If QuantiEserciziCompletati > UBound(ArchivioPerStampa, 1) Then
+            ' ReDim Preserve can only grow the last dimension, so the rows are copied into a
+            ' larger archive with the same three columns.
+            Dim Archivio(QuantiEserciziCompletati + 100, 2) As String
+            Array.Copy(ArchivioPerStampa, Archivio, ArchivioPerStampa.Length)
+            ArchivioPerStampa = Archivio
+        End If
         PulsanteAvanti.Focus()
     End Sub
     ''' <summary>
