@@ -14,7 +14,7 @@ Public Class clsOO_Testo
     ''' </summary>
     Public Shared Function ControllaPresenzaOpenOffice() As Boolean
         Try
-            oServiceManager = CreateObject("com.sun.star.ServiceManager")
+            ServiceManager()
             Return True
         Catch ex As Exception
             Return False
