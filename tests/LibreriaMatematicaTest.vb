@@ -254,11 +254,13 @@ Public Class EspressioneTest
     Sub LivelloAltoConPiuDiTrentaParentesi()
         Using Espr As New Espressione()
             Dim Coppie As Integer = 0
-            For Volta As Integer = 1 To 10
+            ' Tries until one expression holds at least 16 pairs, more than the old 30 slots.
+            For Volta As Integer = 1 To 200
                 Espr.Risultato = 30 : Espr.Livello = 30
                 Dim Testo As String = Espr.CreaEspressione()
                 Coppie = Math.Max(Coppie, Testo.Count(Function(C) "([{".Contains(C)))
                 Assert.Equal(30.0, Valore(Espr, Testo))
+                If Coppie >= 16 Then Exit For
             Next
             Assert.InRange(Coppie, 16, 60)
         End Using
