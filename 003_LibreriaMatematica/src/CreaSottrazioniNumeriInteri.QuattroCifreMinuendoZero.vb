@@ -11,14 +11,14 @@ Partial Public Class CreaSottrazioniNumeriInteri
     'con una o piu' cifre del Minuendo uguali a 0
     Public Shared Function Sottrazioni9999Minuendo0UnitaTrovaResto()
         Dim OperazioneStr$
-        Dim LDeceM%, LCentinaiaM%, LMigliaiaM%, L%
+        Dim LDeceM%, LCentinaiaM%, LMigliaiaM%, LUnitaM%
         ' Minuendo has four digits: thousands 1..9, the zero place fixed, and the other places
         ' 1..9.
-        L = 0
+        LUnitaM = 0
         LDeceM = Int(Rnd() * 9) + 1
         LCentinaiaM = Int(Rnd() * 9) + 1
         LMigliaiaM = Int(Rnd() * 9) + 1
-        Minuendo = LMigliaiaM * 1000 + LCentinaiaM * 100 + LDeceM * 10 + L
+        Minuendo = LMigliaiaM * 1000 + LCentinaiaM * 100 + LDeceM * 10 + LUnitaM
         ' The subtrahend is 0..Minuendo-1, so the result is at least 1 and can have four digits.
         Sottraendo = Int(Rnd() * Minuendo)
         Resto = Minuendo - Sottraendo
@@ -29,13 +29,13 @@ Partial Public Class CreaSottrazioniNumeriInteri
     '
     Public Shared Function Sottrazioni9999Minuendo0DecineTrovaResto()
         Dim OperazioneStr$
-        Dim LUnitaM%, LCentinaiaM%, LMigliaiaM%, L%
+        Dim LUnitaM%, LCentinaiaM%, LMigliaiaM%, LDeceM%
         LUnitaM = Int(Rnd() * 9) + 1
-        L = 0
+        LDeceM = 0
         LCentinaiaM = Int(Rnd() * 9) + 1
         LMigliaiaM = Int(Rnd() * 9) + 1
-        ' L holds the tens zero, e.g. thousands 2, hundreds 4, units 6 give 2406.
-        Minuendo = LMigliaiaM * 1000 + LCentinaiaM * 100 + L * 10 + LUnitaM
+        ' The tens are zero, e.g. thousands 2, hundreds 4, units 6 give 2406.
+        Minuendo = LMigliaiaM * 1000 + LCentinaiaM * 100 + LDeceM * 10 + LUnitaM
         Sottraendo = Int(Rnd() * Minuendo)
         Resto = Minuendo - Sottraendo
         OperazioneStr = StringaOperazioneTrovaResto(999)
@@ -44,13 +44,13 @@ Partial Public Class CreaSottrazioniNumeriInteri
     '
     Public Shared Function Sottrazioni9999Minuendo0CentinaiaTrovaResto()
         Dim OperazioneStr$
-        Dim LUnitaM%, LDeceM%, LMigliaiaM%, L%
+        Dim LUnitaM%, LDeceM%, LMigliaiaM%, LCentinaiaM%
         LUnitaM = Int(Rnd() * 9) + 1
         LDeceM = Int(Rnd() * 9) + 1
-        L = 0
+        LCentinaiaM = 0
         LMigliaiaM = Int(Rnd() * 9) + 1
         ' For example, thousands 5, tens 2, units 8 give 5028.
-        Minuendo = LMigliaiaM * 1000 + L * 100 + LDeceM * 10 + LUnitaM
+        Minuendo = LMigliaiaM * 1000 + LCentinaiaM * 100 + LDeceM * 10 + LUnitaM
         Sottraendo = Int(Rnd() * Minuendo)
         Resto = Minuendo - Sottraendo
         OperazioneStr = StringaOperazioneTrovaResto(999)
@@ -59,13 +59,13 @@ Partial Public Class CreaSottrazioniNumeriInteri
     '
     Public Shared Function Sottrazioni9999Minuendo0DecineUnitaTrovaResto()
         Dim OperazioneStr$
-        Dim L1%, LCentinaiaM%, LMigliaiaM%, L%
-        L1 = 0
-        L = 0
+        Dim LUnitaM%, LCentinaiaM%, LMigliaiaM%, LDeceM%
+        LUnitaM = 0
+        LDeceM = 0
         LCentinaiaM = Int(Rnd() * 9) + 1
         LMigliaiaM = Int(Rnd() * 9) + 1
         ' For example, thousands 6 and hundreds 3 give 6300.
-        Minuendo = LMigliaiaM * 1000 + LCentinaiaM * 100 + L * 10 + L1
+        Minuendo = LMigliaiaM * 1000 + LCentinaiaM * 100 + LDeceM * 10 + LUnitaM
         Sottraendo = Int(Rnd() * Minuendo)
         Resto = Minuendo - Sottraendo
         OperazioneStr = StringaOperazioneTrovaResto(999)
@@ -74,13 +74,13 @@ Partial Public Class CreaSottrazioniNumeriInteri
     '
     Public Shared Function Sottrazioni9999Minuendo0CentinaiaUnitaTrovaResto()
         Dim OperazioneStr$
-        Dim L1%, LDecineM%, LMigliaiaM%, L%
-        L1 = 0
-        L = 0
-        LDecineM = Int(Rnd() * 9) + 1
+        Dim LUnitaM%, LDeceM%, LMigliaiaM%, LCentinaiaM%
+        LUnitaM = 0
+        LCentinaiaM = 0
+        LDeceM = Int(Rnd() * 9) + 1
         LMigliaiaM = Int(Rnd() * 9) + 1
         ' For example, thousands 3 and tens 6 give 3060.
-        Minuendo = LMigliaiaM * 1000 + L * 100 + LDecineM * 10 + L1
+        Minuendo = LMigliaiaM * 1000 + LCentinaiaM * 100 + LDeceM * 10 + LUnitaM
         Sottraendo = Int(Rnd() * Minuendo)
         Resto = Minuendo - Sottraendo
         OperazioneStr = StringaOperazioneTrovaResto(999)
@@ -89,13 +89,13 @@ Partial Public Class CreaSottrazioniNumeriInteri
     '
     Public Shared Function Sottrazioni9999Minuendo0CentinaiaDecineTrovaResto()
         Dim OperazioneStr$
-        Dim L2%, LUnitaM%, LMigliaiaM%, L%
+        Dim LDeceM%, LUnitaM%, LMigliaiaM%, LCentinaiaM%
         LUnitaM = Int(Rnd() * 9) + 1
-        L2 = 0
-        L = 0
+        LDeceM = 0
+        LCentinaiaM = 0
         LMigliaiaM = Int(Rnd() * 9) + 1
         ' For example, thousands 7 and units 4 give 7004.
-        Minuendo = LMigliaiaM * 1000 + L * 100 + L2 * 10 + LUnitaM
+        Minuendo = LMigliaiaM * 1000 + LCentinaiaM * 100 + LDeceM * 10 + LUnitaM
         Sottraendo = Int(Rnd() * Minuendo)
         Resto = Minuendo - Sottraendo
         OperazioneStr = StringaOperazioneTrovaResto(999)
@@ -104,13 +104,13 @@ Partial Public Class CreaSottrazioniNumeriInteri
     '
     Public Shared Function Sottrazioni9999Minuendo0CentinaiaDecineUnitaTrovaResto()
         Dim OperazioneStr$
-        Dim L1%, L2%, L%, LMigliaiaM%
-        L1 = 0
-        L2 = 0
-        L = 0
+        Dim LUnitaM%, LDeceM%, LCentinaiaM%, LMigliaiaM%
+        LUnitaM = 0
+        LDeceM = 0
+        LCentinaiaM = 0
         LMigliaiaM = Int(Rnd() * 9) + 1
         ' Minuendo is a whole thousand from 1000 to 9000.
-        Minuendo = LMigliaiaM * 1000 + L * 100 + L2 * 10 + L1
+        Minuendo = LMigliaiaM * 1000 + LCentinaiaM * 100 + LDeceM * 10 + LUnitaM
         Sottraendo = Int(Rnd() * Minuendo)
         Resto = Minuendo - Sottraendo
         OperazioneStr = StringaOperazioneTrovaResto(999)

@@ -9,12 +9,12 @@ Partial Public Class CreaSottrazioniNumeriInteri
     ' oppure le decine, oppure L'unita' e le decine uguali a 0
     Public Shared Function Sottrazioni999Minuendo0UnitaTrovaResto()
         Dim OperazioneStr$
-        Dim LDeceM%, LCentinaiaM%, L%
+        Dim LDeceM%, LCentinaiaM%, LUnitaM%
         ' The zero digit is fixed and the other digits are 1..9, so only the chosen place is zero.
-        L = 0
+        LUnitaM = 0
         LDeceM = Int(Rnd() * 9) + 1
         LCentinaiaM = Int(Rnd() * 9) + 1
-        Minuendo = LCentinaiaM * 100 + LDeceM * 10 + L
+        Minuendo = LCentinaiaM * 100 + LDeceM * 10 + LUnitaM
         ' Minuendo is at least 100, so a subtrahend of 0..Minuendo-1 leaves a result of at least
         ' 1.
         Sottraendo = Int(Rnd() * Minuendo)
@@ -25,12 +25,12 @@ Partial Public Class CreaSottrazioniNumeriInteri
     '
     Public Shared Function Sottrazioni999Minuendo0DecineTrovaResto()
         Dim OperazioneStr$
-        Dim LUnitaM%, LCentinaiaM%, L%
+        Dim LUnitaM%, LCentinaiaM%, LDeceM%
         LUnitaM = Int(Rnd() * 9) + 1
-        L = 0
+        LDeceM = 0
         LCentinaiaM = Int(Rnd() * 9) + 1
-        ' L holds the tens zero, e.g. hundreds 3 and units 7 give 307.
-        Minuendo = LCentinaiaM * 100 + L * 10 + LUnitaM
+        ' The tens are zero, e.g. hundreds 3 and units 7 give 307.
+        Minuendo = LCentinaiaM * 100 + LDeceM * 10 + LUnitaM
         Sottraendo = Int(Rnd() * Minuendo)
         Resto = Minuendo - Sottraendo
         OperazioneStr = StringaOperazioneTrovaResto(999)
@@ -39,12 +39,12 @@ Partial Public Class CreaSottrazioniNumeriInteri
     '
     Public Shared Function Sottrazioni999Minuendo0DecineUnitaTrovaResto()
         Dim OperazioneStr$
-        Dim L1%, L%, LCentinaiaM%
-        L1 = 0
-        L = 0
+        Dim LUnitaM%, LDeceM%, LCentinaiaM%
+        LUnitaM = 0
+        LDeceM = 0
         LCentinaiaM = Int(Rnd() * 9) + 1
         ' Minuendo is a whole hundred from 100 to 900.
-        Minuendo = LCentinaiaM * 100 + L * 10 + L1
+        Minuendo = LCentinaiaM * 100 + LDeceM * 10 + LUnitaM
         Sottraendo = Int(Rnd() * Minuendo)
         Resto = Minuendo - Sottraendo
         OperazioneStr = StringaOperazioneTrovaResto(999)
