@@ -37,8 +37,7 @@ Public Class CreaMoltiplicazioniNumeriInteri
 
         ' Problem and solution are joined by "#"; both contain only digits, spaces, "x", "=" and
         ' underscores, so the first "#" always splits them apart.
-        Dim priorityString As String = StringaOperazione + "#" + StringaSoluzione
-        Return priorityString
+        Return StringaOperazione + "#" + StringaSoluzione
     End Function
 
     ''' <summary>
@@ -53,8 +52,7 @@ Public Class CreaMoltiplicazioniNumeriInteri
         StringaSoluzione = StringaSoluzione + Format(SecondoTermine, "### ### ##0").Trim() + " = "
         StringaSoluzione = StringaSoluzione + Format(Prodotto, "### ### ##0").Trim()
 
-        Dim priorityString As String = StringaOperazione + "#" + StringaSoluzione
-        Return priorityString
+        Return StringaOperazione + "#" + StringaSoluzione
     End Function
     ''' <summary>
     ''' Problem with the second factor blanked, followed by the full solution.
@@ -68,8 +66,7 @@ Public Class CreaMoltiplicazioniNumeriInteri
         StringaSoluzione = StringaSoluzione + Format(SecondoTermine, "### ### ##0").Trim() + " = "
         StringaSoluzione = StringaSoluzione + Format(Prodotto, "### ### ##0").Trim()
 
-        Dim priorityString As String = StringaOperazione + "#" + StringaSoluzione
-        Return priorityString
+        Return StringaOperazione + "#" + StringaSoluzione
     End Function
 
 
@@ -114,8 +111,7 @@ Public Class CreaMoltiplicazioniNumeriInteri
         End While
         ' With both factors up to 10 the product ranges 0..100.
         Prodotto = PrimoTermine * SecondoTermine
-        Dim s As String = StringaOperazioneTrovaProdotto(99)
-        Return s
+        Return StringaOperazioneTrovaProdotto(99)
     End Function
     Public Shared Function CreaTabellinaTrovaPrimoTermine(ByVal n0 As Boolean, ByVal n1 As Boolean, ByVal n2 As Boolean, ByVal n3 As Boolean, ByVal n4 As Boolean, ByVal n5 As Boolean, ByVal n6 As Boolean, ByVal n7 As Boolean, ByVal n8 As Boolean, ByVal n9 As Boolean, ByVal n10 As Boolean, ByVal s0 As Boolean, ByVal s1 As Boolean, ByVal s2 As Boolean, ByVal s3 As Boolean, ByVal s4 As Boolean, ByVal s5 As Boolean, ByVal s6 As Boolean, ByVal s7 As Boolean, ByVal s8 As Boolean, ByVal s9 As Boolean, ByVal s10 As Boolean)
 
@@ -154,8 +150,7 @@ Public Class CreaMoltiplicazioniNumeriInteri
             SecondoTermine = Int(Rnd() * 11)
         End While
         Prodotto = PrimoTermine * SecondoTermine
-        Dim s As String = StringaOperazioneTrovaPrimoTermine(99)
-        Return s
+        Return StringaOperazioneTrovaPrimoTermine(99)
     End Function
 
     Public Shared Function CreaTabellinaTrovaSecondoTermine(ByVal n0 As Boolean, ByVal n1 As Boolean, ByVal n2 As Boolean, ByVal n3 As Boolean, ByVal n4 As Boolean, ByVal n5 As Boolean, ByVal n6 As Boolean, ByVal n7 As Boolean, ByVal n8 As Boolean, ByVal n9 As Boolean, ByVal n10 As Boolean, ByVal s0 As Boolean, ByVal s1 As Boolean, ByVal s2 As Boolean, ByVal s3 As Boolean, ByVal s4 As Boolean, ByVal s5 As Boolean, ByVal s6 As Boolean, ByVal s7 As Boolean, ByVal s8 As Boolean, ByVal s9 As Boolean, ByVal s10 As Boolean)
@@ -195,88 +190,79 @@ Public Class CreaMoltiplicazioniNumeriInteri
             SecondoTermine = Int(Rnd() * 11)
         End While
         Prodotto = PrimoTermine * SecondoTermine
-        Dim s As String = StringaOperazioneTrovaSecondoTermine(99)
-        Return s
+        Return StringaOperazioneTrovaSecondoTermine(99)
     End Function
 
     Public Shared Function Moltiplicazione99SenzaCambioTrovaProdotto()
         ' Rnd() is below 1, so digits fall in 1..9 and the multiplier in 2..9 on this first draw.
-        Dim PrimoTermine2Cifre As Integer = Int(Rnd() * 9) + 1.0F
-        Dim SecondoTermine2Cifre As Integer = Int(Rnd() * 9) + 1.0F
-        Dim SecondoTermine1Cifra As Integer = Int(Rnd() * 8) + 2.0F
+        Dim PrimoTermine2Cifre As Integer = Int(Rnd() * 9) + 1
+        Dim SecondoTermine2Cifre As Integer = Int(Rnd() * 9) + 1
+        Dim SecondoTermine1Cifra As Integer = Int(Rnd() * 8) + 2
         ' Redraws all three values until each digit times the multiplier is at most 9, so no
         ' column carries. Example: 23 x 3 = 69.
         Do While ((PrimoTermine2Cifre * SecondoTermine1Cifra > 9) Or (SecondoTermine2Cifre * SecondoTermine1Cifra > 9))
-            PrimoTermine2Cifre = Int(Rnd() * 9) + 1.0F
-            SecondoTermine2Cifre = Int(Rnd() * 9) + 1.0F
-            SecondoTermine1Cifra = Int(Rnd() * 8) + 2.0F
+            PrimoTermine2Cifre = Int(Rnd() * 9) + 1
+            SecondoTermine2Cifre = Int(Rnd() * 9) + 1
+            SecondoTermine1Cifra = Int(Rnd() * 8) + 2
         Loop
         ' SecondoTermine2Cifre is the tens digit and PrimoTermine2Cifre the units digit.
         PrimoTermine = SecondoTermine2Cifre * 10 + PrimoTermine2Cifre
         SecondoTermine = SecondoTermine1Cifra
         Prodotto = PrimoTermine * SecondoTermine
-        Dim stringaOperazione As String
-        stringaOperazione = StringaOperazioneTrovaProdotto(99)
-        Return stringaOperazione
+        Return StringaOperazioneTrovaProdotto(99)
     End Function
 
     Public Shared Function Moltiplicazione99SenzaCambioTrovaSecondoTermine()
-        Dim PrimoTermine2Cifre As Integer = Int(Rnd() * 9) + 1.0F
-        Dim SecondoTermine2Cifre As Integer = Int(Rnd() * 9) + 1.0F
-        Dim SecondoTermine1Cifra As Integer = Int(Rnd() * 8) + 2.0F
+        Dim PrimoTermine2Cifre As Integer = Int(Rnd() * 9) + 1
+        Dim SecondoTermine2Cifre As Integer = Int(Rnd() * 9) + 1
+        Dim SecondoTermine1Cifra As Integer = Int(Rnd() * 8) + 2
         Do While ((PrimoTermine2Cifre * SecondoTermine1Cifra > 9) Or (SecondoTermine2Cifre * SecondoTermine1Cifra > 9))
-            PrimoTermine2Cifre = Int(Rnd() * 9) + 1.0F
-            SecondoTermine2Cifre = Int(Rnd() * 9) + 1.0F
-            SecondoTermine1Cifra = Int(Rnd() * 8) + 2.0F
+            PrimoTermine2Cifre = Int(Rnd() * 9) + 1
+            SecondoTermine2Cifre = Int(Rnd() * 9) + 1
+            SecondoTermine1Cifra = Int(Rnd() * 8) + 2
         Loop
         PrimoTermine = SecondoTermine2Cifre * 10 + PrimoTermine2Cifre
         SecondoTermine = SecondoTermine1Cifra
         Prodotto = PrimoTermine * SecondoTermine
-        Dim stringaOperazione As String
-        stringaOperazione = StringaOperazioneTrovaSecondoTermine(99)
-        Return stringaOperazione
+        Return StringaOperazioneTrovaSecondoTermine(99)
     End Function
 
     Public Shared Function Moltiplicazione99ConCambioTrovaProdotto()
-        Dim PrimoTermine2Cifre As Integer = Int(Rnd() * 9) + 1.0F
-        Dim SecondoTermine2Cifre As Integer = Int(Rnd() * 9) + 1.0F
-        Dim SecondoTermine1Cifra As Integer = Int(Rnd() * 9) + 1.0F
+        Dim PrimoTermine2Cifre As Integer = Int(Rnd() * 9) + 1
+        Dim SecondoTermine2Cifre As Integer = Int(Rnd() * 9) + 1
+        Dim SecondoTermine1Cifra As Integer = Int(Rnd() * 9) + 1
         ' Units product must carry and tens product plus that carry must stay at most 9, so the
         ' product keeps two digits. Example: 14 x 3 gives 12, then 1*3+1 = 4, so 42.
         Do While (((PrimoTermine2Cifre * SecondoTermine1Cifra < 10)) Or ((SecondoTermine2Cifre * SecondoTermine1Cifra + PrimoTermine2Cifre * SecondoTermine1Cifra \ 10 > 9)))
-            PrimoTermine2Cifre = Int(Rnd() * 9) + 1.0F
-            SecondoTermine2Cifre = Int(Rnd() * 9) + 1.0F
-            SecondoTermine1Cifra = Int(Rnd() * 9) + 1.0F
+            PrimoTermine2Cifre = Int(Rnd() * 9) + 1
+            SecondoTermine2Cifre = Int(Rnd() * 9) + 1
+            SecondoTermine1Cifra = Int(Rnd() * 9) + 1
         Loop
         PrimoTermine = SecondoTermine2Cifre * 10 + PrimoTermine2Cifre
         SecondoTermine = SecondoTermine1Cifra
         Prodotto = PrimoTermine * SecondoTermine
-        Dim stringaOperazione As String
-        stringaOperazione = StringaOperazioneTrovaProdotto(99)
-        Return stringaOperazione
+        Return StringaOperazioneTrovaProdotto(99)
     End Function
 
     Public Shared Function Moltiplicazione999SenzaCambioTrovaProdotto()
-        Dim PrimoTermine3Cifre As Integer = Int(Rnd() * 9) + 1.0F
-        Dim SecondoTermine3Cifre As Integer = Int(Rnd() * 9) + 1.0F
-        Dim TerzoTermine3Cifre As Integer = Int(Rnd() * 9) + 1.0F
-        Dim SecondoTermine1Cifra As Integer = Int(Rnd() * 8) + 2.0F
+        Dim PrimoTermine3Cifre As Integer = Int(Rnd() * 9) + 1
+        Dim SecondoTermine3Cifre As Integer = Int(Rnd() * 9) + 1
+        Dim TerzoTermine3Cifre As Integer = Int(Rnd() * 9) + 1
+        Dim SecondoTermine1Cifra As Integer = Int(Rnd() * 8) + 2
         ' Redraws all four values together until the units, tens and hundreds products are each at
         ' most 9.
         Do While ((PrimoTermine3Cifre * SecondoTermine1Cifra > 9) Or (SecondoTermine3Cifre * SecondoTermine1Cifra > 9) Or (TerzoTermine3Cifre * SecondoTermine1Cifra > 9))
-            PrimoTermine3Cifre = Int(Rnd() * 9) + 1.0F
-            TerzoTermine3Cifre = Int(Rnd() * 9) + 1.0F
-            SecondoTermine3Cifre = Int(Rnd() * 9) + 1.0F
-            SecondoTermine1Cifra = Int(Rnd() * 8) + 2.0F
+            PrimoTermine3Cifre = Int(Rnd() * 9) + 1
+            TerzoTermine3Cifre = Int(Rnd() * 9) + 1
+            SecondoTermine3Cifre = Int(Rnd() * 9) + 1
+            SecondoTermine1Cifra = Int(Rnd() * 8) + 2
         Loop
         ' TerzoTermine3Cifre is the hundreds digit, SecondoTermine3Cifre the tens,
         ' PrimoTermine3Cifre the units.
         PrimoTermine = TerzoTermine3Cifre * 100 + SecondoTermine3Cifre * 10 + PrimoTermine3Cifre
         SecondoTermine = SecondoTermine1Cifra
         Prodotto = PrimoTermine * SecondoTermine
-        Dim stringaOperazione As String
-        stringaOperazione = StringaOperazioneTrovaProdotto(99)
-        Return stringaOperazione
+        Return StringaOperazioneTrovaProdotto(99)
     End Function
     Public Shared Function Moltiplicazione999CambioUnitaTrovaProdotto()
         Dim PrimoTermine3Cifre As Integer = Int(Rnd() * 9) + 1
@@ -287,17 +273,15 @@ Public Class CreaMoltiplicazioniNumeriInteri
         ' 9, and hundreds product must stay at most 9, so the only carry is from units into tens.
         ' Example: 215 x 2 gives 10, then 1*2+1 = 3, then 2*2 = 4, so 430.
         Do While ((PrimoTermine3Cifre * SecondoTermine1Cifra < 10) Or (SecondoTermine3Cifre * SecondoTermine1Cifra + PrimoTermine3Cifre * SecondoTermine1Cifra \ 10 > 9) Or (TerzoTermine3Cifre * SecondoTermine1Cifra > 9))
-            PrimoTermine3Cifre = Int(Rnd() * 9) + 1.0F
-            TerzoTermine3Cifre = Int(Rnd() * 9) + 1.0F
-            SecondoTermine3Cifre = Int(Rnd() * 9) + 1.0F
-            SecondoTermine1Cifra = Int(Rnd() * 9) + 1.0F
+            PrimoTermine3Cifre = Int(Rnd() * 9) + 1
+            TerzoTermine3Cifre = Int(Rnd() * 9) + 1
+            SecondoTermine3Cifre = Int(Rnd() * 9) + 1
+            SecondoTermine1Cifra = Int(Rnd() * 9) + 1
         Loop
         PrimoTermine = TerzoTermine3Cifre * 100 + SecondoTermine3Cifre * 10 + PrimoTermine3Cifre
         SecondoTermine = SecondoTermine1Cifra
         Prodotto = PrimoTermine * SecondoTermine
-        Dim stringaOperazione As String
-        stringaOperazione = StringaOperazioneTrovaProdotto(99)
-        Return stringaOperazione
+        Return StringaOperazioneTrovaProdotto(99)
     End Function
 
     Public Shared Function Moltiplicazione999CambioDecineTrovaProdotto()
@@ -309,17 +293,15 @@ Public Class CreaMoltiplicazioniNumeriInteri
         ' carry at most 9, so the only carry is from tens into hundreds. Example: 152 x 2 gives 4,
         ' then 10, then 1*2+1 = 3, so 304.
         Do While ((PrimoTermine3Cifre * SecondoTermine1Cifra > 9) Or (SecondoTermine3Cifre * SecondoTermine1Cifra < 10) Or (TerzoTermine3Cifre * SecondoTermine1Cifra + SecondoTermine3Cifre * SecondoTermine1Cifra \ 10 > 9))
-            PrimoTermine3Cifre = Int(Rnd() * 9) + 1.0F
-            TerzoTermine3Cifre = Int(Rnd() * 9) + 1.0F
-            SecondoTermine3Cifre = Int(Rnd() * 9) + 1.0F
-            SecondoTermine1Cifra = Int(Rnd() * 9) + 1.0F
+            PrimoTermine3Cifre = Int(Rnd() * 9) + 1
+            TerzoTermine3Cifre = Int(Rnd() * 9) + 1
+            SecondoTermine3Cifre = Int(Rnd() * 9) + 1
+            SecondoTermine1Cifra = Int(Rnd() * 9) + 1
         Loop
         PrimoTermine = TerzoTermine3Cifre * 100 + SecondoTermine3Cifre * 10 + PrimoTermine3Cifre
         SecondoTermine = SecondoTermine1Cifra
         Prodotto = PrimoTermine * SecondoTermine
-        Dim stringaOperazione As String
-        stringaOperazione = StringaOperazioneTrovaProdotto(99)
-        Return stringaOperazione
+        Return StringaOperazioneTrovaProdotto(99)
     End Function
 
     Public Shared Function Moltiplicazione999SenzaCambioUnitaDecineTrovaProdotto()
@@ -331,17 +313,15 @@ Public Class CreaMoltiplicazioniNumeriInteri
         ' the tens column (its product plus the units carry) must stay at most 9. Example: 155 x 2
         ' gives 10, then 10+1 = 11, then 2+1 = 3, so 310.
         Do While ((PrimoTermine3Cifre * SecondoTermine1Cifra < 10) Or (SecondoTermine3Cifre * SecondoTermine1Cifra < 10) Or (TerzoTermine3Cifre * SecondoTermine1Cifra + (SecondoTermine3Cifre * SecondoTermine1Cifra + PrimoTermine3Cifre * SecondoTermine1Cifra \ 10) \ 10 > 9))
-            PrimoTermine3Cifre = Int(Rnd() * 9) + 1.0F
-            TerzoTermine3Cifre = Int(Rnd() * 9) + 1.0F
-            SecondoTermine3Cifre = Int(Rnd() * 9) + 1.0F
-            SecondoTermine1Cifra = Int(Rnd() * 9) + 1.0F
+            PrimoTermine3Cifre = Int(Rnd() * 9) + 1
+            TerzoTermine3Cifre = Int(Rnd() * 9) + 1
+            SecondoTermine3Cifre = Int(Rnd() * 9) + 1
+            SecondoTermine1Cifra = Int(Rnd() * 9) + 1
         Loop
         PrimoTermine = TerzoTermine3Cifre * 100 + SecondoTermine3Cifre * 10 + PrimoTermine3Cifre
         SecondoTermine = SecondoTermine1Cifra
         Prodotto = PrimoTermine * SecondoTermine
-        Dim stringaOperazione As String
-        stringaOperazione = StringaOperazioneTrovaProdotto(99)
-        Return stringaOperazione
+        Return StringaOperazioneTrovaProdotto(99)
     End Function
 
 End Class
