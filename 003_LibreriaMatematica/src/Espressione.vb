@@ -52,7 +52,7 @@ Public Class Espressione
         Dim Primo As String
         Dim Nr As Integer
         Dim Tipo As Integer
-        Dim ESparentesi As Boolean
+        Dim SeParentesi As Boolean
 
         Dim i1 As Integer
         Dim i2 As Integer
@@ -151,10 +151,10 @@ Public Class Espressione
                     Case 1  '                 ADDIZIONE
 
                         If Op > 0 Then
-                            If Op = 1 Then ESparentesi = False
-                            If Op = 2 Then ESparentesi = True
+                            If Op = 1 Then SeParentesi = False
+                            If Op = 2 Then SeParentesi = True
 
-                            Gruppo = CreaUnaAddizione(Cifra1, ESparentesi)
+                            Gruppo = CreaUnaAddizione(Cifra1, SeParentesi)
 
                             If Gruppo <> "***" Then
                                 Valido = 1
@@ -164,10 +164,10 @@ Public Class Espressione
                     Case 2  '                 SOTTRAZIONE
 
                         If PSN > 0 Then
-                            If PSN = 1 Then ESparentesi = False
-                            If PSN = 2 Then ESparentesi = True
+                            If PSN = 1 Then SeParentesi = False
+                            If PSN = 2 Then SeParentesi = True
 
-                            Gruppo = CreaUnaSottrazione(Cifra1, ESparentesi)
+                            Gruppo = CreaUnaSottrazione(Cifra1, SeParentesi)
 
                             If Gruppo <> "***" Then
                                 Valido = 1
@@ -178,10 +178,10 @@ Public Class Espressione
                     Case 3  '                 MOLTIPLICAZIONE
 
                         If PDN > 0 Then
-                            If PDN = 1 Then ESparentesi = False
-                            If PDN = 2 Then ESparentesi = True
+                            If PDN = 1 Then SeParentesi = False
+                            If PDN = 2 Then SeParentesi = True
 
-                            Gruppo = CreaUnaMoltiplicazione(Cifra1, ESparentesi)
+                            Gruppo = CreaUnaMoltiplicazione(Cifra1, SeParentesi)
 
                             If Gruppo <> "***" Then
                                 Valido = 1
@@ -191,10 +191,10 @@ Public Class Espressione
 
                     Case 4  '                 DIVISIONE
                         If Liv > 0 Then
-                            If Liv = 1 Then ESparentesi = False
-                            If Liv = 2 Then ESparentesi = True
+                            If Liv = 1 Then SeParentesi = False
+                            If Liv = 2 Then SeParentesi = True
 
-                            Gruppo = CreaUnaDivisione(Cifra1, ESparentesi)
+                            Gruppo = CreaUnaDivisione(Cifra1, SeParentesi)
 
                             If Gruppo <> "***" Then
                                 Valido = 1
