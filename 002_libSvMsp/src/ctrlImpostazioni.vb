@@ -74,8 +74,8 @@ Public Class ctrlImpostazioni
                 End If
                 RichTextBoxProvaLettura.SelectionStart = e.CharacterPosition
                 RichTextBoxProvaLettura.SelectionLength = e.CharacterCount
-                Dim ttrfont As New Font(RichTextBoxProvaLettura.Font, FontStyle.Underline)
-                RichTextBoxProvaLettura.SelectionFont = ttrfont
+                Dim underlinefont As New Font(RichTextBoxProvaLettura.Font, FontStyle.Underline)
+                RichTextBoxProvaLettura.SelectionFont = underlinefont
         End Select
         ' Collapsing the selection leaves only the formatting visible, with the caret at the start
         ' of the current word.
